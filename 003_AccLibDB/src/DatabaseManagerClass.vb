@@ -1,0 +1,110 @@
+Imports System.Data.SqlClient
+Public Class DatabaseManagerClass
+
+    Public ConnectionString As String = ""
+    Public ConnectionObj As SqlConnection = Nothing
+    Public TransactionObj As SqlTransaction = Nothing
+
+    Public Function GetNextID() As Long
+        Dim T As New DatabaseManagerClass
+        Dim ErrorMSG As String = ""
+        If Not T.OpenDatabaseConnection(ErrorMSG) Then
+            Throw New Exception(ErrorMSG)
+        End If
+
+        T.ExecuteSQL("update vars set varvalue=varvalue where varname =@0", "counter")
+        Dim DT = T.FillDataTable("select * from vars where varname=@0 ", "counter")
+
+        Dim NewID As Long = DT.Rows(0)("varvalue")
+        DT.Dispose()
+        NewID += 1
+
+        T.ExecuteSQL("update vars set varvalue=@0 where varname=@1", NewID.ToString, "counter")
+
+        T.Commit()
+        If Not T.CloseDatabase(ErrorMSG) Then
+            Throw New Exception(ErrorMSG)
+        End If
+        Return NewID
+    End Function
+
+    Public Function CloseDatabase(ByRef ErrorMSG As String) As Boolean
+        Try
+            Rollback()
+            TransactionObj.Dispose()
+            ConnectionObj.Close()
+            ConnectionObj.Dispose()
+
+            Return True
+        Catch ex As Exception
+            ErrorMSG = ex.Message
+            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            Return False
+        End Try
+    End Function
+
+    Public Function OpenDatabaseConnection(ByRef ErrorMSG As String) As Boolean
+        Try
+            ConnectionString = "Data Source=(localdb)\v11.0;Initial Catalog=accountingdb;Integrated Security=True"
+            ConnectionObj = New SqlConnection(ConnectionString)
+            ConnectionObj.Open()
+
+
+            TransactionObj = ConnectionObj.BeginTransaction
+            Return True
+        Catch ex As Exception
+            ErrorMSG = ex.Message
+            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            Return False
+        End Try
+    End Function
+
+
+    Public Sub ExecuteSQL(ByVal SQL As String, ByVal ParamArray PRM() As Object)
+
+
+        Dim CMD = New SqlCommand
+        CMD.Connection = ConnectionObj
+        CMD.Transaction = TransactionObj
+        CMD.CommandText = SQL
+
+        For ParameterIndex = 0 To PRM.Count - 1
+            CMD.Parameters.AddWithValue("@" + ParameterIndex.ToString, PRM(ParameterIndex))
+        Next
+
+        CMD.ExecuteNonQuery()
+    End Sub
+
+    Public Sub Commit()
+        TransactionObj.Commit()
+        TransactionObj.Dispose()
+        TransactionObj = ConnectionObj.BeginTransaction
+    End Sub
+
+    Public Sub Rollback()
+        TransactionObj.Rollback()
+        TransactionObj.Dispose()
+        TransactionObj = ConnectionObj.BeginTransaction
+    End Sub
+
+
+    Public Function FillDataTable(ByVal SQL As String, ByVal ParamArray PRM() As Object) As DataTable
+
+        Dim CMD = New SqlCommand
+        CMD.Connection = ConnectionObj
+        CMD.Transaction = TransactionObj
+        CMD.CommandText = SQL
+
+        For ParameterIndex = 0 To PRM.Count - 1
+            CMD.Parameters.AddWithValue("@" + ParameterIndex.ToString, PRM(ParameterIndex))
+        Next
+
+        Dim DA = New SqlDataAdapter()
+        Dim DT = New DataTable
+        DA.SelectCommand = CMD
+        DA.Fill(DT)
+        CMD.Dispose()
+        DA.Dispose()
+        Return DT
+    End Function
+End Class
