@@ -28,7 +28,7 @@ Public Class DatabaseManagerClass
         Return NewID
     End Function
 
-    Public Function CloseDatabase(ByRef ErrorMSG As String) As Boolean
+    Public Function CloseDatabase(Optional ByRef ErrorMSG As String = "") As Boolean
         Try
             Rollback()
             TransactionObj.Dispose()
@@ -45,7 +45,7 @@ Public Class DatabaseManagerClass
 
     Public Function OpenDatabaseConnection(ByRef ErrorMSG As String) As Boolean
         Try
-            ConnectionString = "Data Source=(localdb)\v11.0;Initial Catalog=accountingdb;Integrated Security=True"
+            ConnectionString = Configuration.ConfigurationManager.ConnectionStrings("accountingdb").ConnectionString
             ConnectionObj = New SqlConnection(ConnectionString)
             ConnectionObj.Open()
 
