@@ -1,4 +1,4 @@
-Imports [Lib].DB
+Imports AccLib.DB
 Public Class Form1
 
     ''' <summary>
@@ -6,7 +6,7 @@ Public Class Form1
     ''' close failure can be told apart.
     ''' </summary>
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         ' Starts empty, so a failure that sets no text shows just "fail".
         Dim er As String = ""
         If db.OpenDatabaseConnection(er) Then
@@ -24,7 +24,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         Dim er As String = ""
         ' Every later call needs the open connection, so the handler stops here when opening
         ' fails.
@@ -48,7 +48,7 @@ Public Class Form1
         acc.AccountHolderName = "smith"
         acc.AccountBalance = 50
         acc.AccountNotes = "a very rich man"
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         Dim er As String = ""
         If Not db.OpenDatabaseConnection(er) Then
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
@@ -66,7 +66,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         Dim er As String = ""
         If Not db.OpenDatabaseConnection(er) Then
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
@@ -84,7 +84,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles Button5.Click
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         Dim er As String = ""
         If Not db.OpenDatabaseConnection(er) Then
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
@@ -103,7 +103,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button6_Click(sender As System.Object, e As System.EventArgs) Handles Button6.Click
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         Dim er As String = ""
         If Not db.OpenDatabaseConnection(er) Then
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
@@ -127,7 +127,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         Dim er As String = ""
         If Not db.OpenDatabaseConnection(er) Then
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
@@ -145,7 +145,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles Button8.Click
-        Dim db As New [Lib].DB.DatabaseManagerClass
+        Dim db As New AccLib.DB.DatabaseManagerClass
         Dim er As String = ""
         If Not db.OpenDatabaseConnection(er) Then
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
