@@ -43,6 +43,7 @@ Public Class TdsSession
 
     Public Sub New(ByVal C As TcpClient, ByVal Settings As String)
         Client = C
+        Client.NoDelay = True
         Net = C.GetStream()
         PgSettings = Settings
     End Sub
@@ -115,9 +116,11 @@ Public Class TdsSession
         Do
             Dim Chunk = Math.Min(PacketSize - 8, Data.Length - Offset)
             Dim Last = Offset + Chunk >= Data.Length
+            Dim Packet(Chunk + 7) As Byte
             Dim Header As Byte() = {&H4, CByte(If(Last, 1, 0)), CByte((Chunk + 8) >> 8), CByte((Chunk + 8) And &HFF), 0, 0, PacketId, 0}
-            Net.Write(Header, 0, 8)
-            Net.Write(Data, Offset, Chunk)
+            Header.CopyTo(Packet, 0)
+            Array.Copy(Data, Offset, Packet, 8, Chunk)
+            Net.Write(Packet, 0, Packet.Length)
             Offset += Chunk
             PacketId = CByte((PacketId + 1) And &HFF)
             If Last Then Exit Do
