@@ -33,4 +33,22 @@ Public Class AccountsStatementClass
         End Try
     End Function
 
+    ''' <summary>
+    ''' The account's statement rows, oldest receipt date first, in the column order of the report's
+    ''' AccountStatementDataTable. An account with no receipts gives an empty table.
+    ''' </summary>
+    Public Shared Function GenerateAccountStatement(ByVal DB As DatabaseManagerClass, ByVal AccID As Long, ByRef ErrorMSG As String) As DataTable
+        Try
+            Return DB.FillDataTable("select s.id,s.accountid,s.receiptid,a.accountholdername,s.receiptdate,r.receiptnumber,s.oldbalance,s.balancechange,s.newbalance " + _
+                                    "from accountsstatement s, accounts a, receipts r " + _
+                                    "where s.accountid=@0 and a.accountid=s.accountid and r.receiptid=s.receiptid " + _
+                                    "order by s.receiptdate,s.id", AccID)
+        Catch ex As Exception
+            DB.Rollback()
+            ErrorMSG = ex.Message
+            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            Return Nothing
+        End Try
+    End Function
+
 End Class
