@@ -3,6 +3,7 @@
 # SQL Server stand-in (stubs/SqlServer) on 127.0.0.1:1433, then runs the tests or a program, and
 # stops what it started when it ends.
 #   ./run.sh test          the tests, on a fresh accountingdb
+#   ./run.sh gui           the main window (on the DISPLAY it is given)
 #   ./run.sh testproject   the TestProject window (on the DISPLAY it is given)
 set -euo pipefail
 cd "$(dirname "$0")"
@@ -12,8 +13,9 @@ PGPORT=54329
 MODE=${1:-test}
 case "$MODE" in
   test) ;;
+  gui) EXE=001_AccLibGUI/src/bin/Debug/net48/AccLibGUI.exe ;;
   testproject) EXE=004_TestProject/src/bin/Debug/net48/TestProject.exe ;;
-  *) echo "usage: $0 test|testproject" >&2; exit 2 ;;
+  *) echo "usage: $0 test|gui|testproject" >&2; exit 2 ;;
 esac
 AS_ROOT=false; [ "$(id -u)" -eq 0 ] && AS_ROOT=true
 

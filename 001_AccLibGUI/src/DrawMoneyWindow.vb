@@ -1,0 +1,23 @@
+''' <summary>
+''' Money goes from the chosen account out to the outside account -1. The caller sets Mode to
+''' exactly "Add" or "Edit" before showing. For Edit it also sets OldReceipt. The result is OK only
+''' after a save succeeds.
+''' </summary>
+Public Class DrawMoneyWindow
+    Public Mode As String = "Add"
+    Public OldReceipt As AccLib.DB.ReceiptClass = Nothing
+
+    Private Sub DrawMoneyWindow_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        GUIModule.LoadReceiptWindow(Me.Mode, Me.OldReceipt, Me.ReceiptNumber, Me.ReceiptDate, Me.ReceiptAmount, Me.SourceAccount, Nothing)
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If GUIModule.SaveReceiptWindow(Me.Mode, Me.OldReceipt, Me.ReceiptNumber, Me.ReceiptDate, Me.ReceiptAmount, Me.SourceAccount, Nothing) Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        End If
+    End Sub
+End Class
