@@ -31,24 +31,27 @@ fi
 
 dotnet build AccLib.slnx -nologo -v q
 
-# PostgreSQL refuses to run as root: as root it runs as the postgres user.
+# PostgreSQL refuses to run as root: as root it runs as the postgres user, with its data, socket
+# and log in a folder of this checkout under /var/tmp, which that user can reach from any checkout.
 PGBIN=$(ls -d /usr/lib/postgresql/*/bin | sort -V | tail -n 1)
 as_postgres() { if $AS_ROOT; then runuser -u postgres -- "$@"; else "$@"; fi; }
-mkdir -p "$STATE/sock"
-if $AS_ROOT; then chown postgres "$STATE" "$STATE/sock"; fi
-if [ ! -s "$STATE/pgdata/PG_VERSION" ]; then
-  as_postgres "$PGBIN/initdb" -D "$STATE/pgdata" -U postgres --auth=trust -E UTF8 --locale=C.UTF-8 >/dev/null
+PGSTATE=$STATE
+if $AS_ROOT; then PGSTATE=/var/tmp/accountingdb-$(printf %s "$ROOT" | md5sum | cut -c1-12); fi
+mkdir -p "$STATE" "$PGSTATE/sock"
+if $AS_ROOT; then chown postgres "$PGSTATE" "$PGSTATE/sock"; fi
+if [ ! -s "$PGSTATE/pgdata/PG_VERSION" ]; then
+  as_postgres "$PGBIN/initdb" -D "$PGSTATE/pgdata" -U postgres --auth=trust -E UTF8 --locale=C.UTF-8 >/dev/null
 fi
-as_postgres "$PGBIN/pg_ctl" -D "$STATE/pgdata" -l "$STATE/postgres.log" -w \
-  -o "-p $PGPORT -k $STATE/sock -c listen_addresses=''" start >/dev/null
+as_postgres "$PGBIN/pg_ctl" -D "$PGSTATE/pgdata" -l "$PGSTATE/postgres.log" -w \
+  -o "-p $PGPORT -k $PGSTATE/sock -c listen_addresses=''" start >/dev/null
 STANDIN=
 cleanup() {
   if [ -n "$STANDIN" ]; then kill "$STANDIN" 2>/dev/null || true; fi
-  as_postgres "$PGBIN/pg_ctl" -D "$STATE/pgdata" -m fast -w stop >/dev/null || true
+  as_postgres "$PGBIN/pg_ctl" -D "$PGSTATE/pgdata" -m fast -w stop >/dev/null || true
 }
 trap cleanup EXIT
 
-pg() { PGOPTIONS="-c client_min_messages=warning" "$PGBIN/psql" -h "$STATE/sock" -p $PGPORT -U postgres -v ON_ERROR_STOP=1 -q "$@"; }
+pg() { PGOPTIONS="-c client_min_messages=warning" "$PGBIN/psql" -h "$PGSTATE/sock" -p $PGPORT -U postgres -v ON_ERROR_STOP=1 -q "$@"; }
 if [ "$MODE" = test ]; then pg -c "drop database if exists accountingdb"; fi
 if [ -z "$(pg -tAc "select 1 from pg_database where datname = 'accountingdb'")" ]; then
   pg -c "create database accountingdb"
@@ -56,7 +59,7 @@ if [ -z "$(pg -tAc "select 1 from pg_database where datname = 'accountingdb'")" 
 fi
 
 dotnet stubs/SqlServer/bin/Debug/net10.0/SqlServerStandIn.dll 1433 \
-  "Host=$STATE/sock;Port=$PGPORT;Username=postgres" >"$STATE/standin.log" 2>&1 &
+  "Host=$PGSTATE/sock;Port=$PGPORT;Username=postgres" >"$STATE/standin.log" 2>&1 &
 STANDIN=$!
 until (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; do
   kill -0 "$STANDIN" 2>/dev/null || { cat "$STATE/standin.log" >&2; exit 1; }
