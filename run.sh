@@ -34,7 +34,7 @@ dotnet build AccLib.slnx -nologo -v q
 # PostgreSQL refuses to run as root: as root it runs as the postgres user, with its data, socket
 # and log in a folder of this checkout under /var/tmp, which that user can reach from any checkout.
 PGBIN=$(ls -d /usr/lib/postgresql/*/bin | sort -V | tail -n 1)
-as_postgres() { if $AS_ROOT; then runuser -u postgres -- "$@"; else "$@"; fi; }
+as_postgres() { if $AS_ROOT; then (cd "$PGSTATE" && runuser -u postgres -- "$@"); else "$@"; fi; }
 PGSTATE=$STATE
 if $AS_ROOT; then PGSTATE=/var/tmp/accountingdb-$(printf %s "$ROOT" | md5sum | cut -c1-12); fi
 mkdir -p "$STATE" "$PGSTATE/sock"
