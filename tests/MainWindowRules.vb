@@ -20,4 +20,33 @@ Public Class MainWindowRules
         End Using
         Assert.Equal(ReceiptsBefore, CInt(Scalar("select count(*) from receipts")))
     End Sub
+
+    <Fact>
+    Public Sub AnotherUserGetsNoSystemUsersTabEvenWhenALoadFails()
+        Dim DB = Open()
+        Dim Er As String = ""
+        Assert.True(New UsersClass With {.UserName = "clerk", .UserPassword = "pw", .UserStatus = "enabled"}.InsertIntoDatabase(DB, Er, True), Er)
+        DB.CloseDatabase()
+        Using W As New ApplicationMainWindow
+            ' a grid bound to anything but a BindingSource makes its fill fail
+            W.AccountsDataGridVIew.DataSource = New DataTable
+            Using Answer As New Timer With {.Interval = 50}
+                AddHandler Answer.Tick, Sub()
+                                            For Each Window In Application.OpenForms.Cast(Of Form).ToList()
+                                                Dim Login = TryCast(Window, ApplicationLoginWindow)
+                                                If Login IsNot Nothing Then
+                                                    Login.txUserName.Text = "clerk"
+                                                    Login.txPassword.Text = "pw"
+                                                    Login.Button1.PerformClick()
+                                                ElseIf Window.GetType().Name.Contains("MessageBox") Then
+                                                    Window.Close()
+                                                End If
+                                            Next
+                                        End Sub
+                Answer.Start()
+                W.Show()
+            End Using
+            Assert.DoesNotContain(W.TabPage4, W.TabControl1.TabPages.Cast(Of TabPage))
+        End Using
+    End Sub
 End Class

@@ -52,6 +52,12 @@ Public Class ApplicationMainWindow
             End
         End If
 
+        'check the if the logged in user is 'admin' or not
+        If LoggedUser.UserName <> "admin" Then
+            'this user is not the administrator, so we will remove the users management tab
+            TabControl1.TabPages.Remove(TabPage4)
+        End If
+
         'load the accounts data grid view
         If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
             'error
@@ -78,12 +84,6 @@ Public Class ApplicationMainWindow
 
         'close the database connection
         dbc.CloseDatabase()
-
-        'check the if the logged in user is 'admin' or not
-        If LoggedUser.UserName <> "admin" Then
-            'this user is not the administrator, so we will remove the users management tab
-            TabControl1.TabPages.Remove(TabPage4)
-        End If
     End Sub
 #End Region
 
