@@ -61,4 +61,16 @@ Public Class DataRules
         Assert.Equal(50D, CDec(Scalar("select oldbalance from accountsstatement where accountid=@0 and receiptdate='2021-03-10'", Acc.AccountID)))
         Assert.Equal(150D, CDec(Scalar("select newbalance from accountsstatement where accountid=@0 and receiptdate='2021-03-10'", Acc.AccountID)))
     End Sub
+
+    <Fact>
+    Public Sub AFailedUpdateIsReportedEvenWhenTheLogCanNotBeWritten()
+        Dim DB = Open()
+        Dim Er As String = ""
+        Dim U As New UsersClass With {.UserName = "long name", .UserPassword = "pw", .UserStatus = "enabled"}
+        Assert.True(U.InsertIntoDatabase(DB, Er, True), Er)
+        U.UserName = New String("x"c, 101)
+        WithUnwritableLog(Sub() Assert.False(U.UpdateUser(DB, Er, True)))
+        DB.CloseDatabase()
+        Assert.NotEqual("", Er)
+    End Sub
 End Class

@@ -49,4 +49,17 @@ Public Class MainWindowRules
             Assert.DoesNotContain(W.TabPage4, W.TabControl1.TabPages.Cast(Of TabPage))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AFailedGridFillIsReportedEvenWhenTheLogCanNotBeWritten()
+        Using W As New ApplicationMainWindow
+            W.UsersDGV.DataSource = New DataTable
+            Dim DB = Open()
+            Dim Er As String = ""
+            WithUnwritableLog(Sub() Assert.False(GUIModule.FillDGVWithUsers(W.UsersDGV, DB, Er)))
+            DB.CloseDatabase()
+            Assert.NotEqual("", Er)
+            Assert.Null(W.UsersDGV.DataSource)
+        End Using
+    End Sub
 End Class

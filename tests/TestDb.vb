@@ -35,4 +35,19 @@ Module TestDb
     Function Balance(ByVal AccountID As Long) As Decimal
         Return CDec(Scalar("select accountbalance from accounts where accountid=@0", AccountID))
     End Function
+
+    ' Runs Body while the error log, c:\log\log.txt in the working folder, can not be written: a
+    ' folder stands at its path. The log written before comes back afterwards.
+    Sub WithUnwritableLog(ByVal Body As Action)
+        Const LogPath = "c:\log\log.txt"
+        Const KeptPath = LogPath & ".kept"
+        If IO.File.Exists(LogPath) Then IO.File.Move(LogPath, KeptPath)
+        IO.Directory.CreateDirectory(LogPath)
+        Try
+            Body()
+        Finally
+            IO.Directory.Delete(LogPath)
+            If IO.File.Exists(KeptPath) Then IO.File.Move(KeptPath, LogPath)
+        End Try
+    End Sub
 End Module

@@ -37,7 +37,7 @@ Public Module GUIModule
             ' Rollback runs for every failure, including grid errors after the table was loaded.
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString() & ControlChars.CrLf & ControlChars.CrLf)
+            AccLib.DB.LogModule.AppendToLog(ex.ToString() & ControlChars.CrLf & ControlChars.CrLf)
             DGV.DataSource = Nothing
             Return False
         End Try
@@ -76,7 +76,7 @@ Public Module GUIModule
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString() & ControlChars.CrLf & ControlChars.CrLf)
+            AccLib.DB.LogModule.AppendToLog(ex.ToString() & ControlChars.CrLf & ControlChars.CrLf)
             DGV.DataSource = Nothing
             Return False
         End Try
@@ -114,7 +114,7 @@ Public Module GUIModule
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString() & ControlChars.CrLf & ControlChars.CrLf)
+            AccLib.DB.LogModule.AppendToLog(ex.ToString() & ControlChars.CrLf & ControlChars.CrLf)
             DGV.DataSource = Nothing
             Return False
         End Try

@@ -67,7 +67,7 @@ Public Class AccountsClass
             ' earlier steps.
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return False
         End Try
     End Function
@@ -84,7 +84,7 @@ Public Class AccountsClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return Nothing
         End Try
     End Function
@@ -102,7 +102,7 @@ Public Class AccountsClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return False
         End Try
     End Function
@@ -135,7 +135,7 @@ Public Class AccountsClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return False
         End Try
     End Function
@@ -162,7 +162,7 @@ Public Class AccountsClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return False
         End Try
     End Function
@@ -187,7 +187,7 @@ Public Class AccountsClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return False
         End Try
     End Function

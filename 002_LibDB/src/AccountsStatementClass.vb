@@ -28,7 +28,7 @@ Public Class AccountsStatementClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return False
         End Try
     End Function
@@ -46,7 +46,7 @@ Public Class AccountsStatementClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString + vbNewLine + vbNewLine)
+            AppendToLog(ex.ToString + vbNewLine + vbNewLine)
             Return Nothing
         End Try
     End Function

@@ -53,7 +53,7 @@ Public Class DatabaseManagerClass
             Return True
         Catch ex As Exception
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 
@@ -82,7 +82,7 @@ Public Class DatabaseManagerClass
             Return True
         Catch ex As Exception
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 

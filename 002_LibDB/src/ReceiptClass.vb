@@ -43,7 +43,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 
@@ -77,7 +77,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 
@@ -108,7 +108,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 
@@ -144,7 +144,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return Nothing
         End Try
 
@@ -227,7 +227,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 

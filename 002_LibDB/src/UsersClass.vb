@@ -26,7 +26,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 
@@ -63,7 +63,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 
@@ -101,7 +101,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return Nothing
         End Try
 

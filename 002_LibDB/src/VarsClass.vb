@@ -20,7 +20,7 @@ Public Class VarsClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
     End Function
@@ -50,7 +50,7 @@ Public Class VarsClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            File.AppendAllText("c:\log\log.txt", ex.ToString & vbCrLf & vbCrLf)
+            AppendToLog(ex.ToString & vbCrLf & vbCrLf)
             Return False
         End Try
 

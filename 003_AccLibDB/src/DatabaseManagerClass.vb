@@ -38,7 +38,7 @@ Public Class DatabaseManagerClass
             Return True
         Catch ex As Exception
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function
@@ -54,7 +54,7 @@ Public Class DatabaseManagerClass
             Return True
         Catch ex As Exception
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function

@@ -28,7 +28,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function
@@ -50,7 +50,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
 
@@ -76,7 +76,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function
@@ -109,7 +109,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return Nothing
         End Try
     End Function
@@ -170,7 +170,7 @@ Public Class ReceiptClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function

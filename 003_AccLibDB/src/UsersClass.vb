@@ -15,7 +15,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function
@@ -26,7 +26,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return Nothing
         End Try
     End Function
@@ -41,7 +41,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function
@@ -66,7 +66,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return False
         End Try
     End Function
@@ -95,7 +95,7 @@ Public Class UsersClass
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message
-            IO.File.AppendAllText("c:\log\log.txt", ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
+            AppendToLog(ex.ToString + ControlChars.NewLine + ControlChars.NewLine)
             Return Nothing
 
         End Try
