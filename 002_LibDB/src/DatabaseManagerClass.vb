@@ -17,14 +17,20 @@ Public Class DatabaseManagerClass
         If ret = False Then
             Throw New Exception(ErrorMSG)
         End If
-        DB.ExecuteSQL("update vars set varvalue=varvalue where varname =@0", "counter")
-        Data = DB.FillDataTable("select * from vars where varname=@0 ", "counter")
-        ID = Data.Rows(0)("varvalue")
-        Data.Dispose()
-        ID += 1
+        Try
+            DB.ExecuteSQL("update vars set varvalue=varvalue where varname =@0", "counter")
+            Data = DB.FillDataTable("select * from vars where varname=@0 ", "counter")
+            ID = Data.Rows(0)("varvalue")
+            Data.Dispose()
+            ID += 1
 
-        DB.ExecuteSQL("update vars set varvalue=@0 where varname=@1", ID.ToString, "counter")
-        DB.Commit()
+            DB.ExecuteSQL("update vars set varvalue=@0 where varname=@1", ID.ToString, "counter")
+            DB.Commit()
+        Catch
+            ' the second connection and its lock on the counter row go with the failure
+            DB.CloseDatabase(ErrorMSG)
+            Throw
+        End Try
         ret = DB.CloseDatabase(ErrorMSG)
         If ret = False Then
             Throw New Exception(ErrorMSG)

@@ -12,16 +12,23 @@ Public Class DatabaseManagerClass
             Throw New Exception(ErrorMSG)
         End If
 
-        T.ExecuteSQL("update vars set varvalue=varvalue where varname =@0", "counter")
-        Dim DT = T.FillDataTable("select * from vars where varname=@0 ", "counter")
+        Dim NewID As Long
+        Try
+            T.ExecuteSQL("update vars set varvalue=varvalue where varname =@0", "counter")
+            Dim DT = T.FillDataTable("select * from vars where varname=@0 ", "counter")
 
-        Dim NewID As Long = DT.Rows(0)("varvalue")
-        DT.Dispose()
-        NewID += 1
+            NewID = DT.Rows(0)("varvalue")
+            DT.Dispose()
+            NewID += 1
 
-        T.ExecuteSQL("update vars set varvalue=@0 where varname=@1", NewID.ToString, "counter")
+            T.ExecuteSQL("update vars set varvalue=@0 where varname=@1", NewID.ToString, "counter")
 
-        T.Commit()
+            T.Commit()
+        Catch
+            ' the second connection and its lock on the counter row go with the failure
+            T.CloseDatabase()
+            Throw
+        End Try
         If Not T.CloseDatabase(ErrorMSG) Then
             Throw New Exception(ErrorMSG)
         End If
