@@ -193,7 +193,7 @@ Public Class ReceiptClass
 
             SLP = New AccountsStatementClass
             SLP.AccountID = SourceAccount.AccountID
-            SLP.BalanceChange = ReceiptAmount
+            SLP.BalanceChange = -ReceiptAmount
             SLP.OldBalance = SourceAccount.AccountBalance
             SLP.NewBalance = SourceAccount.AccountBalance - ReceiptAmount
             SLP.ReceiptDate = ReceiptDate
