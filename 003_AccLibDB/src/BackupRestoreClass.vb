@@ -88,7 +88,9 @@ Public Class BackupRestoreClass
         Dim RC As Integer = 0
 
         While RC <> L
-            RC += FS.Read(Byts, RC, L - RC)
+            Dim ReadCount = FS.Read(Byts, RC, L - RC)
+            If ReadCount = 0 Then Throw New EndOfStreamException()
+            RC += ReadCount
         End While
         Return System.Text.Encoding.GetEncoding("windows-1256").GetString(Byts)
 
