@@ -39,7 +39,9 @@ Public Class Form1
             MsgBox(dt.Rows(0)(0) & vbCrLf & dt.Rows(0)(1))
             dt.Dispose()
         Catch ex As Exception
-            MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
+            MsgBox("fail" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+        Finally
+            db.CloseDatabase()
         End Try
     End Sub
 
@@ -62,6 +64,8 @@ Public Class Form1
             End If
         Catch ex As Exception
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
+        Finally
+            db.CloseDatabase()
         End Try
     End Sub
 
@@ -80,6 +84,8 @@ Public Class Form1
             End If
         Catch ex As Exception
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
+        Finally
+            db.CloseDatabase()
         End Try
     End Sub
 
@@ -99,6 +105,8 @@ Public Class Form1
             End If
         Catch ex As Exception
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
+        Finally
+            db.CloseDatabase()
         End Try
     End Sub
 
@@ -123,6 +131,8 @@ Public Class Form1
             End If
         Catch ex As Exception
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
+        Finally
+            db.CloseDatabase()
         End Try
     End Sub
 
@@ -141,6 +151,8 @@ Public Class Form1
             MsgBox(usr.UserName & vbCrLf & usr.UserStatus)
         Catch ex As Exception
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
+        Finally
+            db.CloseDatabase()
         End Try
     End Sub
 
@@ -162,6 +174,8 @@ Public Class Form1
 
         Catch ex As Exception
             MsgBox("fail" & vbCrLf & er, MsgBoxStyle.Critical)
+        Finally
+            db.CloseDatabase()
         End Try
     End Sub
 End Class
