@@ -12,7 +12,7 @@ Public Class ReceiptClass
                                                         ByVal NewRCP As ReceiptClass, _
                                                         ByRef ErrorMSG As String, _
                                                         ByVal Commit As Boolean) As Boolean
-        Dim Dt As String
+        Dim RecalculateFromDate As String
         Dim ret As Boolean
 
         Try
@@ -24,12 +24,12 @@ Public Class ReceiptClass
                 Throw New Exception(ErrorMSG)
             End If
 
-            Dt = OldRCP.ReceiptDate
-            If Dt > NewRCP.ReceiptDate Then
-                Dt = NewRCP.ReceiptDate
+            RecalculateFromDate = OldRCP.ReceiptDate
+            If RecalculateFromDate > NewRCP.ReceiptDate Then
+                RecalculateFromDate = NewRCP.ReceiptDate
             End If
 
-            ret = AccountsClass.RecalculateReceipts(DB, Dt, ErrorMSG, False)
+            ret = AccountsClass.RecalculateReceipts(DB, RecalculateFromDate, ErrorMSG, False)
             If ret = False Then
                 Throw New Exception(ErrorMSG)
             End If
@@ -156,8 +156,8 @@ Public Class ReceiptClass
 
         Dim SourceAccount As AccountsClass
         Dim DestinationAccount As AccountsClass
-        Dim SLP As AccountsStatementClass
-        Dim DLP As AccountsStatementClass
+        Dim SourceStatement As AccountsStatementClass
+        Dim DestinationStatement As AccountsStatementClass
         Dim ret As Boolean
 
         Try
@@ -191,27 +191,27 @@ Public Class ReceiptClass
             DB.ExecuteSQL("update accounts set accountbalance=accountbalance - @0 ,  accountversion=accountversion+1 where accountid=@1", ReceiptAmount, SourceAccountID)
             DB.ExecuteSQL("update accounts set accountbalance=accountbalance + @0 ,  accountversion=accountversion+1 where accountid=@1", ReceiptAmount, DestinationAccountID)
 
-            SLP = New AccountsStatementClass
-            SLP.AccountID = SourceAccount.AccountID
-            SLP.BalanceChange = -ReceiptAmount
-            SLP.OldBalance = SourceAccount.AccountBalance
-            SLP.NewBalance = SourceAccount.AccountBalance - ReceiptAmount
-            SLP.ReceiptDate = ReceiptDate
-            SLP.ReceiptID = ReceiptID
-            ret = SLP.InsertIntoDatabase(DB, ErrorMSG, False)
+            SourceStatement = New AccountsStatementClass
+            SourceStatement.AccountID = SourceAccount.AccountID
+            SourceStatement.BalanceChange = -ReceiptAmount
+            SourceStatement.OldBalance = SourceAccount.AccountBalance
+            SourceStatement.NewBalance = SourceAccount.AccountBalance - ReceiptAmount
+            SourceStatement.ReceiptDate = ReceiptDate
+            SourceStatement.ReceiptID = ReceiptID
+            ret = SourceStatement.InsertIntoDatabase(DB, ErrorMSG, False)
             If ret = False Then
                 Throw New Exception(ErrorMSG)
             End If
 
 
-            DLP = New AccountsStatementClass
-            DLP.AccountID = DestinationAccount.AccountID
-            DLP.BalanceChange = ReceiptAmount
-            DLP.OldBalance = DestinationAccount.AccountBalance
-            DLP.NewBalance = DestinationAccount.AccountBalance + ReceiptAmount
-            DLP.ReceiptDate = ReceiptDate
-            DLP.ReceiptID = ReceiptID
-            ret = DLP.InsertIntoDatabase(DB, ErrorMSG, False)
+            DestinationStatement = New AccountsStatementClass
+            DestinationStatement.AccountID = DestinationAccount.AccountID
+            DestinationStatement.BalanceChange = ReceiptAmount
+            DestinationStatement.OldBalance = DestinationAccount.AccountBalance
+            DestinationStatement.NewBalance = DestinationAccount.AccountBalance + ReceiptAmount
+            DestinationStatement.ReceiptDate = ReceiptDate
+            DestinationStatement.ReceiptID = ReceiptID
+            ret = DestinationStatement.InsertIntoDatabase(DB, ErrorMSG, False)
             If ret = False Then
                 Throw New Exception(ErrorMSG)
             End If

@@ -74,21 +74,21 @@ Public Class UsersClass
                                      ByVal vPassword As String, _
                                      ByRef ErrorMSG As String) As UsersClass
 
-        Dim UsrrObj As UsersClass
+        Dim UserObj As UsersClass
         Dim ret As Boolean
 
 
 
         Try
 
-            UsrrObj = New UsersClass
-            ret = UsrrObj.LoadFromDatabase(DB, vUserName, ErrorMSG)
+            UserObj = New UsersClass
+            ret = UserObj.LoadFromDatabase(DB, vUserName, ErrorMSG)
             If ret = False Then
                 Return Nothing
             End If
 
 
-            If UsrrObj.UserPassword <> vPassword Then
+            If UserObj.UserPassword <> vPassword Then
                 DB.Rollback()
                 ErrorMSG = "Invalid password."
                 Return Nothing
@@ -96,7 +96,7 @@ Public Class UsersClass
 
 
 
-            Return UsrrObj
+            Return UserObj
 
         Catch ex As Exception
             DB.Rollback()

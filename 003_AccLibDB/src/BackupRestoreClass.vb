@@ -83,16 +83,16 @@ Public Class BackupRestoreClass
         Dim L1 As Long = FS.ReadByte()
         Dim L2 As Long = FS.ReadByte()
         Dim L3 As Long = FS.ReadByte()
-        Dim L = L0 + L1 * 256 + L2 * 256 * 256 + L3 * 256 * 256 * 256
-        Dim Byts(L - 1) As Byte
-        Dim RC As Integer = 0
+        Dim BytesLength = L0 + L1 * 256 + L2 * 256 * 256 + L3 * 256 * 256 * 256
+        Dim TextInBytes(BytesLength - 1) As Byte
+        Dim BytesRead As Integer = 0
 
-        While RC <> L
-            Dim ReadCount = FS.Read(Byts, RC, L - RC)
+        While BytesRead <> BytesLength
+            Dim ReadCount = FS.Read(TextInBytes, BytesRead, BytesLength - BytesRead)
             If ReadCount = 0 Then Throw New EndOfStreamException()
-            RC += ReadCount
+            BytesRead += ReadCount
         End While
-        Return System.Text.Encoding.GetEncoding("windows-1256").GetString(Byts)
+        Return System.Text.Encoding.GetEncoding("windows-1256").GetString(TextInBytes)
 
 
     End Function
@@ -120,8 +120,8 @@ Public Class BackupRestoreClass
     End Sub
 
     Public Shared Sub LoadTable(ByVal FS As FileStream, ByVal DB As DatabaseManagerClass, ByVal TableName As String)
-        Dim xTableName = LoadString(FS)
-        If xTableName <> TableName Then
+        Dim SavedTableName = LoadString(FS)
+        If SavedTableName <> TableName Then
             Throw New Exception("Wrong table name.")
         End If
         Dim RowsCount As Integer = Integer.Parse(LoadString(FS))

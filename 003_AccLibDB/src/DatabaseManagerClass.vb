@@ -6,30 +6,30 @@ Public Class DatabaseManagerClass
     Public TransactionObj As SqlTransaction = Nothing
 
     Public Function GetNextID() As Long
-        Dim T As New DatabaseManagerClass
+        Dim DB As New DatabaseManagerClass
         Dim ErrorMSG As String = ""
-        If Not T.OpenDatabaseConnection(ErrorMSG) Then
+        If Not DB.OpenDatabaseConnection(ErrorMSG) Then
             Throw New Exception(ErrorMSG)
         End If
 
         Dim NewID As Long
         Try
-            T.ExecuteSQL("update vars set varvalue=varvalue where varname =@0", "counter")
-            Dim DT = T.FillDataTable("select * from vars where varname=@0 ", "counter")
+            DB.ExecuteSQL("update vars set varvalue=varvalue where varname =@0", "counter")
+            Dim DT = DB.FillDataTable("select * from vars where varname=@0 ", "counter")
 
             NewID = DT.Rows(0)("varvalue")
             DT.Dispose()
             NewID += 1
 
-            T.ExecuteSQL("update vars set varvalue=@0 where varname=@1", NewID.ToString, "counter")
+            DB.ExecuteSQL("update vars set varvalue=@0 where varname=@1", NewID.ToString, "counter")
 
-            T.Commit()
+            DB.Commit()
         Catch
             ' the second connection and its lock on the counter row go with the failure
-            T.CloseDatabase()
+            DB.CloseDatabase()
             Throw
         End Try
-        If Not T.CloseDatabase(ErrorMSG) Then
+        If Not DB.CloseDatabase(ErrorMSG) Then
             Throw New Exception(ErrorMSG)
         End If
         Return NewID

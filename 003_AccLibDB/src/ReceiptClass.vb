@@ -139,27 +139,27 @@ Public Class ReceiptClass
             DB.ExecuteSQL("update accounts set accountbalance=accountbalance - @0 ,  accountversion=accountversion+1 where accountid=@1", ReceiptAmount, SourceAccountID)
             DB.ExecuteSQL("update accounts set accountbalance=accountbalance + @0 ,  accountversion=accountversion+1 where accountid=@1", ReceiptAmount, DestinationAccountID)
 
-            Dim acs = New AccountsStatementClass
-            acs.AccountID = SourceAccount.AccountID
-            acs.BalanceChange = -ReceiptAmount
-            acs.OldBalance = SourceAccount.AccountBalance
-            acs.NewBalance = SourceAccount.AccountBalance - ReceiptAmount
-            acs.ReceiptDate = ReceiptDate
-            acs.ReceiptID = ReceiptID
+            Dim SourceStatement = New AccountsStatementClass
+            SourceStatement.AccountID = SourceAccount.AccountID
+            SourceStatement.BalanceChange = -ReceiptAmount
+            SourceStatement.OldBalance = SourceAccount.AccountBalance
+            SourceStatement.NewBalance = SourceAccount.AccountBalance - ReceiptAmount
+            SourceStatement.ReceiptDate = ReceiptDate
+            SourceStatement.ReceiptID = ReceiptID
 
-            If Not acs.InsertIntoDatabase(DB, ErrorMSG, False) Then
+            If Not SourceStatement.InsertIntoDatabase(DB, ErrorMSG, False) Then
                 Throw New Exception(ErrorMSG)
             End If
 
-            Dim acd = New AccountsStatementClass
-            acd.AccountID = DestinationAccount.AccountID
-            acd.BalanceChange = ReceiptAmount
-            acd.OldBalance = DestinationAccount.AccountBalance
-            acd.NewBalance = DestinationAccount.AccountBalance + ReceiptAmount
-            acd.ReceiptDate = ReceiptDate
-            acd.ReceiptID = ReceiptID
+            Dim DestinationStatement = New AccountsStatementClass
+            DestinationStatement.AccountID = DestinationAccount.AccountID
+            DestinationStatement.BalanceChange = ReceiptAmount
+            DestinationStatement.OldBalance = DestinationAccount.AccountBalance
+            DestinationStatement.NewBalance = DestinationAccount.AccountBalance + ReceiptAmount
+            DestinationStatement.ReceiptDate = ReceiptDate
+            DestinationStatement.ReceiptID = ReceiptID
 
-            If Not acd.InsertIntoDatabase(DB, ErrorMSG, False) Then
+            If Not DestinationStatement.InsertIntoDatabase(DB, ErrorMSG, False) Then
                 Throw New Exception(ErrorMSG)
             End If
 
