@@ -79,8 +79,7 @@ Public Class AccountsClass
             Dim SQL As String
             ' The -1 filter matches the AccountID an unsaved AccountsClass holds.
             SQL = "Select accountid,accountholdername,accountbalance,accountnotes,accountversion from accounts where accountid <> -1 order by accountholdername"
-            Dim ans As DataTable = DB.FillDataTable(SQL)
-            Return ans
+            Return DB.FillDataTable(SQL)
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message

@@ -117,7 +117,6 @@ Public Class ReceiptClass
     Public Shared Function GetDataTableForReceipts(ByVal DB As DatabaseManagerClass, _
                                                    ByRef ErrorMSG As String) As DataTable
         Dim SQL As String
-        Dim Data As DataTable
 
         Try
 
@@ -138,8 +137,7 @@ Public Class ReceiptClass
                   "     ReceiptDate,ReceiptID "
 
 
-            Data = DB.FillDataTable(SQL)
-            Return Data
+            Return DB.FillDataTable(SQL)
 
         Catch ex As Exception
             DB.Rollback()

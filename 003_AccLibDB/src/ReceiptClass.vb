@@ -84,8 +84,6 @@ Public Class ReceiptClass
     Public Shared Function GetDataTableForReceipts(ByVal DB As DatabaseManagerClass, ByRef ErrorMSG As String) As DataTable
         Try
 
-            Dim DT As DataTable
-
             Dim SQL = " select                                                             " & ControlChars.NewLine +
                       "	receiptid,                                                       " & ControlChars.NewLine +
                       "	ReceiptNumber,                                                   " & ControlChars.NewLine +
@@ -101,9 +99,7 @@ Public Class ReceiptClass
                       "	 destination.AccountID=Receipts.DestinationAccountID             " & ControlChars.NewLine +
                       " order by                                                           " & ControlChars.NewLine +
                       "     ReceiptDate,ReceiptID "
-            DT = DB.FillDataTable(SQL)
-
-            Return DT
+            Return DB.FillDataTable(SQL)
 
 
         Catch ex As Exception

@@ -21,8 +21,7 @@ Public Class UsersClass
     End Function
     Public Shared Function GetDataTableOfUsers(ByVal DB As DatabaseManagerClass, ByRef ErrorMSG As String) As DataTable
         Try
-            Dim DT = DB.FillDataTable("select userid,username,userstatus from users")
-            Return DT
+            Return DB.FillDataTable("select userid,username,userstatus from users")
         Catch ex As Exception
             DB.Rollback()
             ErrorMSG = ex.Message

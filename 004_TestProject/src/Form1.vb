@@ -166,10 +166,9 @@ Public Class Form1
         Try
             ' The date is passed as text in the same yyyy-MM-dd form used when a receipt is
             ' recorded.
-            Dim suc As Boolean = AccountsClass.RecalculateReceipts(db, "2000-01-01", er, True)
             ' A False result is routed through the Catch the same way, so one MsgBox reports every
             ' failure.
-            If Not suc Then Throw New Exception(er)
+            If Not AccountsClass.RecalculateReceipts(db, "2000-01-01", er, True) Then Throw New Exception(er)
             MsgBox("Success")
 
         Catch ex As Exception
