@@ -12,13 +12,13 @@ Public Module GUIModule
 
             ' The grid must be unbound or bound through a BindingSource. Any other data source
             ' makes this cast throw, so the call fails.
-            Dim B_S As BindingSource = CType(DGV.DataSource, BindingSource) 'retrieve the existing binding source
-            If Not B_S Is Nothing Then
+            Dim OldBS As BindingSource = CType(DGV.DataSource, BindingSource) 'retrieve the existing binding source
+            If Not OldBS Is Nothing Then
                 ' Unbind first so the grid no longer reads the old table while it is disposed.
                 DGV.DataSource = Nothing
-                Dim DT As DataTable = CType(B_S.DataSource, DataTable)
+                Dim DT As DataTable = CType(OldBS.DataSource, DataTable)
                 DT.Dispose()
-                B_S.Dispose()
+                OldBS.Dispose()
             End If
 
             Dim BS As New BindingSource()
@@ -50,12 +50,12 @@ Public Module GUIModule
                 Throw New Exception(ErrorMSG)
             End If
 
-            Dim B_S As BindingSource = CType(DGV.DataSource, BindingSource) 'retrieve the existing binding source
-            If Not B_S Is Nothing Then
+            Dim OldBS As BindingSource = CType(DGV.DataSource, BindingSource) 'retrieve the existing binding source
+            If Not OldBS Is Nothing Then
                 DGV.DataSource = Nothing
-                Dim DT As DataTable = CType(B_S.DataSource, DataTable)
+                Dim DT As DataTable = CType(OldBS.DataSource, DataTable)
                 DT.Dispose()
-                B_S.Dispose()
+                OldBS.Dispose()
             End If
 
             Dim BS As New BindingSource()
@@ -90,12 +90,12 @@ Public Module GUIModule
                 Throw New Exception(ErrorMSG)
             End If
 
-            Dim B_S As BindingSource = CType(DGV.DataSource, BindingSource) 'retrieve the existing binding source
-            If Not B_S Is Nothing Then
+            Dim OldBS As BindingSource = CType(DGV.DataSource, BindingSource) 'retrieve the existing binding source
+            If Not OldBS Is Nothing Then
                 DGV.DataSource = Nothing
-                Dim DT As DataTable = CType(B_S.DataSource, DataTable)
+                Dim DT As DataTable = CType(OldBS.DataSource, DataTable)
                 DT.Dispose()
-                B_S.Dispose()
+                OldBS.Dispose()
             End If
 
             Dim BS As New BindingSource()
