@@ -78,9 +78,9 @@ Public Class MainWindowJobs
     Public Sub AccountsGridListsTheAccounts()
         NewAccount("in the grid")
         Using W As New ApplicationMainWindow
-            Assert.True(FillWith(AddressOf GUIModule.FillDGVWithAccounts, W.AccountsDataGridVIew))
-            Assert.Equal("Account", W.AccountsDataGridVIew.Columns("accountholdername").HeaderText)
-            Assert.Contains("in the grid", CellTexts(W.AccountsDataGridVIew, "accountholdername"))
+            Assert.True(FillWith(AddressOf GUIModule.FillDGVWithAccounts, W.AccountsDataGridView))
+            Assert.Equal("Account", W.AccountsDataGridView.Columns("accountholdername").HeaderText)
+            Assert.Contains("in the grid", CellTexts(W.AccountsDataGridView, "accountholdername"))
         End Using
     End Sub
 

@@ -29,7 +29,7 @@ Public Class MainWindowRules
         DB.CloseDatabase()
         Using W As New ApplicationMainWindow
             ' a grid bound to anything but a BindingSource makes its fill fail
-            W.AccountsDataGridVIew.DataSource = New DataTable
+            W.AccountsDataGridView.DataSource = New DataTable
             Using Answer As New Timer With {.Interval = 50}
                 AddHandler Answer.Tick, Sub()
                                             For Each Window In Application.OpenForms.Cast(Of Form).ToList()

@@ -31,7 +31,7 @@ Partial Class ApplicationMainWindow
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Button9 = New System.Windows.Forms.Button()
-        Me.AccountsDataGridVIew = New System.Windows.Forms.DataGridView()
+        Me.AccountsDataGridView = New System.Windows.Forms.DataGridView()
         Me.TabPage2 = New System.Windows.Forms.TabPage()
         Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
         Me.TableLayoutPanel4 = New System.Windows.Forms.TableLayoutPanel()
@@ -54,7 +54,7 @@ Partial Class ApplicationMainWindow
         Me.TabPage1.SuspendLayout()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.TableLayoutPanel2.SuspendLayout()
-        CType(Me.AccountsDataGridVIew, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.AccountsDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage2.SuspendLayout()
         Me.TableLayoutPanel3.SuspendLayout()
         Me.TableLayoutPanel4.SuspendLayout()
@@ -95,7 +95,7 @@ Partial Class ApplicationMainWindow
         Me.TableLayoutPanel1.ColumnCount = 1
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100!))
         Me.TableLayoutPanel1.Controls.Add(Me.TableLayoutPanel2, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.AccountsDataGridVIew, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.AccountsDataGridView, 0, 1)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(3, 3)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
@@ -173,19 +173,19 @@ Partial Class ApplicationMainWindow
         Me.Button9.Text = "Account Statement"
         Me.Button9.UseVisualStyleBackColor = True
         '
-        'AccountsDataGridVIew
+        'AccountsDataGridView
         '
-        Me.AccountsDataGridVIew.AllowUserToAddRows = False
-        Me.AccountsDataGridVIew.AllowUserToDeleteRows = False
-        Me.AccountsDataGridVIew.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
-        Me.AccountsDataGridVIew.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.AccountsDataGridVIew.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.AccountsDataGridVIew.Location = New System.Drawing.Point(3, 53)
-        Me.AccountsDataGridVIew.Name = "AccountsDataGridVIew"
-        Me.AccountsDataGridVIew.ReadOnly = True
-        Me.AccountsDataGridVIew.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.AccountsDataGridVIew.Size = New System.Drawing.Size(870, 392)
-        Me.AccountsDataGridVIew.TabIndex = 1
+        Me.AccountsDataGridView.AllowUserToAddRows = False
+        Me.AccountsDataGridView.AllowUserToDeleteRows = False
+        Me.AccountsDataGridView.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.AccountsDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.AccountsDataGridView.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.AccountsDataGridView.Location = New System.Drawing.Point(3, 53)
+        Me.AccountsDataGridView.Name = "AccountsDataGridView"
+        Me.AccountsDataGridView.ReadOnly = True
+        Me.AccountsDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.AccountsDataGridView.Size = New System.Drawing.Size(870, 392)
+        Me.AccountsDataGridView.TabIndex = 1
         '
         'TabPage2
         '
@@ -438,7 +438,7 @@ Partial Class ApplicationMainWindow
         Me.TabPage1.ResumeLayout(False)
         Me.TableLayoutPanel1.ResumeLayout(False)
         Me.TableLayoutPanel2.ResumeLayout(False)
-        CType(Me.AccountsDataGridVIew, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.AccountsDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TabPage2.ResumeLayout(False)
         Me.TableLayoutPanel3.ResumeLayout(False)
         Me.TableLayoutPanel4.ResumeLayout(False)
@@ -458,7 +458,7 @@ Partial Class ApplicationMainWindow
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
-    Friend WithEvents AccountsDataGridVIew As System.Windows.Forms.DataGridView
+    Friend WithEvents AccountsDataGridView As System.Windows.Forms.DataGridView
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel

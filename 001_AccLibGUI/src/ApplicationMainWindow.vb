@@ -59,7 +59,7 @@ Public Class ApplicationMainWindow
         End If
 
         'load the accounts data grid view
-        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
+        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
             'error
             MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' On a load failure the method exits without End. The window still opens, and grids
@@ -105,7 +105,7 @@ Public Class ApplicationMainWindow
         End If
 
         'load the accounts data grid view
-        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
+        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
             'error
             MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbc.CloseDatabase()
@@ -132,7 +132,7 @@ Public Class ApplicationMainWindow
                     MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
                     'error
                     MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
@@ -146,13 +146,13 @@ Public Class ApplicationMainWindow
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         'get the selected account
-        If AccountsDataGridVIew.SelectedRows.Count = 0 Then
+        If AccountsDataGridView.SelectedRows.Count = 0 Then
             Exit Sub
         End If
         ' The value is read through the "accountid" column name, so that name must match the
         ' column FillDGVWithAccounts creates. accid is an untyped Object passed as is to
         ' LoadFromDatabaseByAccountID.
-        Dim accid = AccountsDataGridVIew.SelectedRows(0).Cells("accountid").Value
+        Dim accid = AccountsDataGridView.SelectedRows(0).Cells("accountid").Value
         'open the edit account window
         Using crw As New AddAccountWindow
             'create the database connection object
@@ -180,7 +180,7 @@ Public Class ApplicationMainWindow
             ' The connection stays open while the dialog is shown, and the grid refresh below
             ' reuses it.
             If crw.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
                     'error
                     MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
@@ -211,7 +211,7 @@ Public Class ApplicationMainWindow
                     MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
                     'error
                     MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
@@ -272,7 +272,7 @@ Public Class ApplicationMainWindow
                     MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
                     'error
                     MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
@@ -306,7 +306,7 @@ Public Class ApplicationMainWindow
                     MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
                     'error
                     MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
@@ -385,7 +385,7 @@ Public Class ApplicationMainWindow
         End If
         'update the account data grid
         'load the accounts data grid view
-        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridVIew, dbc, err) Then
+        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, err) Then
             'error
             MessageBox.Show("Can not load accounts from the database." & vbCrLf & err, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbc.CloseDatabase()
@@ -409,12 +409,12 @@ Public Class ApplicationMainWindow
     ''' </summary>
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         'get the selected account
-        If AccountsDataGridVIew.SelectedRows.Count = 0 Then
+        If AccountsDataGridView.SelectedRows.Count = 0 Then
             Exit Sub
         End If
         ' accid comes from the "accountid" column and is passed as an untyped Object to
         ' GenerateAccountStatement.
-        Dim accid = AccountsDataGridVIew.SelectedRows(0).Cells("accountid").Value
+        Dim accid = AccountsDataGridView.SelectedRows(0).Cells("accountid").Value
         'open the Account Statement form
         Using rf As New AccountStatementReportForm
             'create the database connection object
