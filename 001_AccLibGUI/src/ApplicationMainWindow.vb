@@ -30,23 +30,23 @@ Public Class ApplicationMainWindow
         'create a database manager object
         Dim dbc As New DatabaseManagerClass
         'connect and check for errors
-        Dim e2 As String = ""
-        ' e2 receives the error text from each call and is reused for every step below. Each
+        Dim errmsg As String = ""
+        ' errmsg receives the error text from each call and is reused for every step below. Each
         ' message therefore shows only the text from the step that failed.
-        If Not dbc.OpenDatabaseConnection(e2) Then
+        If Not dbc.OpenDatabaseConnection(errmsg) Then
             'connection error
-            MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             'end the application
             End
         End If
 
         'log into the system
-        LoggedUser = UsersClass.PerformUserLogin(dbc, un, pw, e2)
+        LoggedUser = UsersClass.PerformUserLogin(dbc, un, pw, errmsg)
         ' Nothing means the login failed. The connection is closed here because End would leave it
         ' open.
         If LoggedUser Is Nothing Then
             'user login error
-            MessageBox.Show("Can not login into the system." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not login into the system." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             'end the application
             dbc.CloseDatabase()
             End
@@ -59,25 +59,25 @@ Public Class ApplicationMainWindow
         End If
 
         'load the accounts data grid view
-        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
+        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, errmsg) Then
             'error
-            MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not load accounts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' On a load failure the method exits without End. The window still opens, and grids
             ' filled before the failure keep their data.
             dbc.CloseDatabase()
             Exit Sub
         End If
         'load the receipts data grid view
-        If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, e2) Then
+        If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, errmsg) Then
             'error
-            MessageBox.Show("Can not load receipts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not load receipts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbc.CloseDatabase()
             Exit Sub
         End If
         'load the users data grid view
-        If Not GUIModule.FillDGVWithUsers(UsersDGV, dbc, e2) Then
+        If Not GUIModule.FillDGVWithUsers(UsersDGV, dbc, errmsg) Then
             'error
-            MessageBox.Show("Can not load users from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not load users from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbc.CloseDatabase()
             Exit Sub
         End If
@@ -97,17 +97,17 @@ Public Class ApplicationMainWindow
         'create a database manager object
         Dim dbc As New DatabaseManagerClass
         'connect and check for errors
-        Dim e2 As String = ""
-        If Not dbc.OpenDatabaseConnection(e2) Then
+        Dim errmsg As String = ""
+        If Not dbc.OpenDatabaseConnection(errmsg) Then
             'connection error
-            MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
         'load the accounts data grid view
-        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
+        If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, errmsg) Then
             'error
-            MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not load accounts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbc.CloseDatabase()
             Exit Sub
         End If
@@ -126,15 +126,15 @@ Public Class ApplicationMainWindow
                 'create the database connection object
                 Dim dbc As New DatabaseManagerClass
                 'connect and check for errors
-                Dim e2 As String = ""
-                If Not dbc.OpenDatabaseConnection(e2) Then
+                Dim errmsg As String = ""
+                If Not dbc.OpenDatabaseConnection(errmsg) Then
                     'connection error
-                    MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
@@ -158,17 +158,17 @@ Public Class ApplicationMainWindow
             'create the database connection object
             Dim dbc As New DatabaseManagerClass
             'connect and check for errors
-            Dim e2 As String = ""
-            If Not dbc.OpenDatabaseConnection(e2) Then
+            Dim errmsg As String = ""
+            If Not dbc.OpenDatabaseConnection(errmsg) Then
                 'connection error
-                MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
             'load the account
             Dim acc As New AccountsClass
-            If Not acc.LoadFromDatabaseByAccountID(dbc, accid, e2) Then
+            If Not acc.LoadFromDatabaseByAccountID(dbc, accid, errmsg) Then
                 'error
-                MessageBox.Show("Can not load account." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Can not load account." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 'close connection
                 dbc.CloseDatabase()
                 Exit Sub
@@ -180,9 +180,9 @@ Public Class ApplicationMainWindow
             ' The connection stays open while the dialog is shown, and the grid refresh below
             ' reuses it.
             If crw.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
@@ -205,21 +205,21 @@ Public Class ApplicationMainWindow
                 'create the database connection object
                 Dim dbc As New DatabaseManagerClass
                 'connect and check for errors
-                Dim e2 As String = ""
-                If Not dbc.OpenDatabaseConnection(e2) Then
+                Dim errmsg As String = ""
+                If Not dbc.OpenDatabaseConnection(errmsg) Then
                     'connection error
-                    MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load receipts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load receipts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
@@ -237,17 +237,17 @@ Public Class ApplicationMainWindow
         'create a database manager object
         Dim dbc As New DatabaseManagerClass
         'connect and check for errors
-        Dim e2 As String = ""
-        If Not dbc.OpenDatabaseConnection(e2) Then
+        Dim errmsg As String = ""
+        If Not dbc.OpenDatabaseConnection(errmsg) Then
             'connection error
-            MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
         'load the receipts data grid view
-        If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, e2) Then
+        If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, errmsg) Then
             'error
-            MessageBox.Show("Can not load receipts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Can not load receipts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbc.CloseDatabase()
             Exit Sub
         End If
@@ -266,21 +266,21 @@ Public Class ApplicationMainWindow
                 'create the database connection object
                 Dim dbc As New DatabaseManagerClass
                 'connect and check for errors
-                Dim e2 As String = ""
-                If Not dbc.OpenDatabaseConnection(e2) Then
+                Dim errmsg As String = ""
+                If Not dbc.OpenDatabaseConnection(errmsg) Then
                     'connection error
-                    MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load receipts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load receipts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
@@ -300,21 +300,21 @@ Public Class ApplicationMainWindow
                 'create the database connection object
                 Dim dbc As New DatabaseManagerClass
                 'connect and check for errors
-                Dim e2 As String = ""
-                If Not dbc.OpenDatabaseConnection(e2) Then
+                Dim errmsg As String = ""
+                If Not dbc.OpenDatabaseConnection(errmsg) Then
                     'connection error
-                    MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithAccounts(AccountsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load accounts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
-                If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, e2) Then
+                If Not GUIModule.FillDGVWithReceipts(ReceiptsDataGridView, dbc, errmsg) Then
                     'error
-                    MessageBox.Show("Can not load receipts from the database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show("Can not load receipts from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     dbc.CloseDatabase()
                     Exit Sub
                 End If
@@ -420,19 +420,19 @@ Public Class ApplicationMainWindow
             'create the database connection object
             Dim dbc As New DatabaseManagerClass
             'connect and check for errors
-            Dim e2 As String = ""
-            If Not dbc.OpenDatabaseConnection(e2) Then
+            Dim errmsg As String = ""
+            If Not dbc.OpenDatabaseConnection(errmsg) Then
                 'connection error
-                MessageBox.Show("Can not open connection with database." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Can not open connection with database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
             'generate data
-            Dim dt As DataTable = AccountsStatementClass.GenerateAccountStatement(dbc, accid, e2)
+            Dim dt As DataTable = AccountsStatementClass.GenerateAccountStatement(dbc, accid, errmsg)
             ' Nothing from GenerateAccountStatement signals an error. An empty table is not an
             ' error and gives an empty report.
             If dt Is Nothing Then
                 'error
-                MessageBox.Show("Can not generate report." & vbCrLf & e2, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Can not generate report." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 'close connection
                 dbc.CloseDatabase()
                 Exit Sub
