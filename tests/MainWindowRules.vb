@@ -22,33 +22,46 @@ Public Class MainWindowRules
     End Sub
 
     <Fact>
-    Public Sub AnotherUserGetsNoSystemUsersTabEvenWhenALoadFails()
+    Public Sub AnotherUserLogsInWithNoMessageAndNoSystemUsersTabEvenWhenALoadFails()
         Dim DB = Open()
         Dim Er As String = ""
         Assert.True(New UsersClass With {.UserName = "clerk", .UserPassword = "pw", .UserStatus = "enabled"}.InsertIntoDatabase(DB, Er, True), Er)
         DB.CloseDatabase()
         Using W As New ApplicationMainWindow
+            Assert.Equal(0, LogInCountingMessages(W, "clerk", "pw"))
+            Assert.DoesNotContain(W.TabPage4, W.TabControl1.TabPages.Cast(Of TabPage))
+        End Using
+        Using W As New ApplicationMainWindow
             ' a grid bound to anything but a BindingSource makes its fill fail
             W.AccountsDataGridView.DataSource = New DataTable
-            Using Answer As New Timer With {.Interval = 50}
-                AddHandler Answer.Tick, Sub()
-                                            For Each Window In Application.OpenForms.Cast(Of Form).ToList()
-                                                Dim Login = TryCast(Window, ApplicationLoginWindow)
-                                                If Login IsNot Nothing Then
-                                                    Login.txUserName.Text = "clerk"
-                                                    Login.txPassword.Text = "pw"
-                                                    Login.Button1.PerformClick()
-                                                ElseIf Window.GetType().Name.Contains("MessageBox") Then
-                                                    Window.Close()
-                                                End If
-                                            Next
-                                        End Sub
-                Answer.Start()
-                W.Show()
-            End Using
+            Assert.Equal(1, LogInCountingMessages(W, "clerk", "pw"))
             Assert.DoesNotContain(W.TabPage4, W.TabControl1.TabPages.Cast(Of TabPage))
         End Using
     End Sub
+
+    ' Shows the main window, logs in through its login window, and closes each message box that
+    ' its Load shows; returns how many it showed.
+    Private Shared Function LogInCountingMessages(ByVal W As ApplicationMainWindow, ByVal UserName As String, ByVal Password As String) As Integer
+        Dim Count = 0
+        Using Answer As New Timer With {.Interval = 50}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Window In Application.OpenForms.Cast(Of Form).ToList()
+                                            Dim Login = TryCast(Window, ApplicationLoginWindow)
+                                            If Login IsNot Nothing Then
+                                                Login.txUserName.Text = UserName
+                                                Login.txPassword.Text = Password
+                                                Login.Button1.PerformClick()
+                                            ElseIf Window.GetType().Name.Contains("MessageBox") Then
+                                                Count += 1
+                                                Window.Close()
+                                            End If
+                                        Next
+                                    End Sub
+            Answer.Start()
+            W.Show()
+        End Using
+        Return Count
+    End Function
 
     <Fact>
     Public Sub AFailedGridFillIsReportedEvenWhenTheLogCanNotBeWritten()

@@ -74,8 +74,8 @@ Public Class ApplicationMainWindow
             dbc.CloseDatabase()
             Exit Sub
         End If
-        'load the users data grid view
-        If Not GUIModule.FillDGVWithUsers(UsersDGV, dbc, errmsg) Then
+        'load the users data grid view, for the admin only: another user's tab was removed above
+        If LoggedUser.UserName = "admin" AndAlso Not GUIModule.FillDGVWithUsers(UsersDGV, dbc, errmsg) Then
             'error
             MessageBox.Show("Can not load users from the database." & vbCrLf & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dbc.CloseDatabase()
