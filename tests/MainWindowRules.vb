@@ -28,28 +28,28 @@ Public Class MainWindowRules
         Assert.True(New UsersClass With {.UserName = "clerk", .UserPassword = "pw", .UserStatus = "enabled"}.InsertIntoDatabase(DB, Er, True), Er)
         DB.CloseDatabase()
         Using W As New ApplicationMainWindow
-            Assert.Equal(0, LogInCountingMessages(W, "clerk", "pw"))
+            Assert.Equal(0, LogInAsClerkCountingMessages(W))
             Assert.DoesNotContain(W.TabPage4, W.TabControl1.TabPages.Cast(Of TabPage))
         End Using
         Using W As New ApplicationMainWindow
             ' a grid bound to anything but a BindingSource makes its fill fail
             W.AccountsDataGridView.DataSource = New DataTable
-            Assert.Equal(1, LogInCountingMessages(W, "clerk", "pw"))
+            Assert.Equal(1, LogInAsClerkCountingMessages(W))
             Assert.DoesNotContain(W.TabPage4, W.TabControl1.TabPages.Cast(Of TabPage))
         End Using
     End Sub
 
-    ' Shows the main window, logs in through its login window, and closes each message box that
-    ' its Load shows; returns how many it showed.
-    Private Shared Function LogInCountingMessages(ByVal W As ApplicationMainWindow, ByVal UserName As String, ByVal Password As String) As Integer
+    ' Shows the main window, logs in as clerk through its login window, and closes each message box
+    ' that its Load shows; returns how many it showed.
+    Private Shared Function LogInAsClerkCountingMessages(ByVal W As ApplicationMainWindow) As Integer
         Dim Count = 0
         Using Answer As New Timer With {.Interval = 50}
             AddHandler Answer.Tick, Sub()
                                         For Each Window In Application.OpenForms.Cast(Of Form).ToList()
                                             Dim Login = TryCast(Window, ApplicationLoginWindow)
                                             If Login IsNot Nothing Then
-                                                Login.txUserName.Text = UserName
-                                                Login.txPassword.Text = Password
+                                                Login.txUserName.Text = "clerk"
+                                                Login.txPassword.Text = "pw"
                                                 Login.Button1.PerformClick()
                                             ElseIf Window.GetType().Name.Contains("MessageBox") Then
                                                 Count += 1
